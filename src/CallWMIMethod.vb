@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Public Class CallWMIMethod
     Public Shared Function Main() As Integer
         Try
-            Dim classInstance As New ManagementObject("\192.168.0.101\root\CIMV2", "Win32_OperatingSystem.Name='Microsoft Windows XP Professional|C:\WINDOWS|\Device\Harddisk0\Partition1'", Nothing)
+            Dim classInstance As New ManagementObject("\\" & If(Environment.GetEnvironmentVariable("WMI_HOST"), "192.168.0.101") & "\root\CIMV2", "Win32_OperatingSystem.Name='Microsoft Windows XP Professional|C:\WINDOWS|\Device\Harddisk0\Partition1'", Nothing)
 
             ' Reboot takes no input parameters, so parameters and options are both Nothing.
             Dim methodResults As ManagementBaseObject = classInstance.InvokeMethod("Reboot", Nothing, Nothing)
