@@ -14,6 +14,7 @@ Public Class CallWMIMethod
             Console.WriteLine("ReturnValue: {0}", methodResults("ReturnValue"))
         Catch e As ManagementException
             MessageBox.Show("An error occurred while trying to execute the WMI method: " & e.Message)
+            Return 1
         End Try
     End Function
 End Class

@@ -1,4 +1,4 @@
-' Stand-in for WMI, which Mono does not implement.
+' Stand-in for WMI, which Mono lacks.
 Public Class ManagementException
     Inherits Exception
 
